@@ -587,8 +587,8 @@ Public Class Form1
             Dim dt As DataTable = dtSetFileInfo.Tables.Add("FILE_INFO")
             dt.Columns.Add("FILE_NAME", System.Type.GetType("System.String"))
             dt.Columns.Add("FILE_SIZE", System.Type.GetType("System.Int64"))
-            dt.Columns.Add("START_POINT", System.Type.GetType("System.Int64"))
-            dt.Columns.Add("LAP_TIME", System.Type.GetType("System.Int64"))
+            dt.Columns.Add("START_POINT", System.Type.GetType("System.Double"))
+            dt.Columns.Add("LAP_TIME", System.Type.GetType("System.Double"))
         End If
     End Sub
 
@@ -671,15 +671,15 @@ Public Class Form1
                         wc.Dispose()
                     End If
                 End If
-                PictureBoxBunnerMain.Load(TempPath & "\banner-main.png")
-                PictureBoxBunnerFill.Load(TempPath & "\banner-fill.png")
+                PictureBoxBunnerMain.Load(System.IO.Path.Combine(TempPath, "banner-main.png"))
+                PictureBoxBunnerFill.Load(System.IO.Path.Combine(TempPath, "banner-fill.png"))
             Else
                 Dim wc As New System.Net.WebClient
                 wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
                 wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
                 wc.Dispose()
-                PictureBoxBunnerMain.Load(TempPath & "\banner-main.png")
-                PictureBoxBunnerFill.Load(TempPath & "\banner-fill.png")
+                PictureBoxBunnerMain.Load(System.IO.Path.Combine(TempPath, "banner-main.png"))
+                PictureBoxBunnerFill.Load(System.IO.Path.Combine(TempPath, "banner-fill.png"))
             End If
 
         Catch ex As Exception
