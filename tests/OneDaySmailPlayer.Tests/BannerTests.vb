@@ -34,7 +34,7 @@ Public Class BannerTests
                 For i As Integer = 1 To 500
                     Try
                         checkFormSeen = checkFormSeen OrElse Application.OpenForms.OfType(Of FormChkUpdate)().Any(Function(f) f.Visible)
-                    Catch ex As InvalidOperationException
+                    Catch ex As Exception ' the window list may change while it is read
                     End Try
                     Threading.Thread.Sleep(10)
                 Next

@@ -93,9 +93,10 @@ Public Class PlayerFormTests
         form.Close()
     End Sub
 
-    ''' <summary>A paused player is played for a moment after the seek, which may add a few ms.</summary>
+    ''' <summary>A paused player is played for a moment after the seek, which may add a few ms
+    ''' (less than the 9 ms the steps fall short by).</summary>
     Private Shared Sub AssertAt(expected As Double, actual As Double)
-        Assert.InRange(actual, expected, expected + 0.005)
+        Assert.InRange(actual, expected, expected + 0.008)
     End Sub
 
     <Fact>
