@@ -629,7 +629,7 @@ Public Class Form1
     ''' Updates the row matching name and size, or adds one, so every write through here keeps one
     ''' row per pair. An empty name writes nothing.
     ''' </summary>
-    Private Sub UpdateFileInfo(ByVal pFileName As String, ByVal pFileSize As Integer, ByVal pStartPoint As Double, ByVal pLapTime As Double)
+    Private Sub UpdateFileInfo(ByVal pFileName As String, ByVal pFileSize As Long, ByVal pStartPoint As Double, ByVal pLapTime As Double)
         If pFileName = "" Then Exit Sub
         If dtSetFileInfo.Tables("FILE_INFO") Is Nothing Then Exit Sub
         Dim dr() As DataRow = dtSetFileInfo.Tables("FILE_INFO").Select("FILE_NAME='" & pFileName.Replace("'", "''") & "' and FILE_SIZE=" & pFileSize.ToString)
@@ -665,19 +665,19 @@ Public Class Form1
             If System.IO.File.Exists(TempPath & "\banner-main.png") Then
                 If System.IO.File.GetLastWriteTime(TempPath & "\banner-main.png") < Now.AddDays(-1) Then
                     If IsInternetConnected() = True Then
-                        Dim wc As New System.Net.WebClient
-                        wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
-                        wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
-                        wc.Dispose()
+                        Using wc As New System.Net.WebClient
+                            wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
+                            wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
+                        End Using
                     End If
                 End If
                 PictureBoxBunnerMain.Load(System.IO.Path.Combine(TempPath, "banner-main.png"))
                 PictureBoxBunnerFill.Load(System.IO.Path.Combine(TempPath, "banner-fill.png"))
             Else
-                Dim wc As New System.Net.WebClient
-                wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
-                wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
-                wc.Dispose()
+                Using wc As New System.Net.WebClient
+                    wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
+                    wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
+                End Using
                 PictureBoxBunnerMain.Load(System.IO.Path.Combine(TempPath, "banner-main.png"))
                 PictureBoxBunnerFill.Load(System.IO.Path.Combine(TempPath, "banner-fill.png"))
             End If

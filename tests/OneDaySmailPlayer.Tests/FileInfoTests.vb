@@ -69,6 +69,24 @@ Public Class FileInfoTests
     End Sub
 
     <Fact>
+    Public Sub AFileOver2GBKeepsItsValuesThroughASwitchAndAClose()
+        Dim big As String = MakeFile("big.mp4", 3L * 1024 * 1024 * 1024)
+        Dim form As Form1 = NewForm()
+        Drop(form, "PanelLeft", big)
+        Enter(form, "8.5", "40")
+        Drop(form, "PanelLeft", MakeFile("small.mp4"))
+        Drop(form, "PanelLeft", big)
+        Assert.Equal({"8.5", "40"}, Boxes(form))
+        Enter(form, "9.25", "40")
+        form.Close()
+
+        form = NewForm()
+        Drop(form, "PanelLeft", big)
+        Assert.Equal({"9.25", "40"}, Boxes(form))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub WithNoConfigTheBoxesStartAt0And60AndClosingWritesOneRowPerLoadedFile()
         Dim form As Form1 = NewForm()
         Drop(form, "PanelLeft", MakeFile("only.mp4"))

@@ -110,12 +110,14 @@ Module Ui
         Loop While clock.ElapsedMilliseconds < milliseconds
     End Sub
 
-    ''' <summary>A new file of the given size in a folder of its own; the players don't decode it.</summary>
-    Function MakeFile(name As String, Optional size As Integer = 1000) As String
+    ''' <summary>A new file of the given size, all zeros, in a folder of its own; the players don't decode it.</summary>
+    Function MakeFile(name As String, Optional size As Long = 1000) As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "odsp-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim file As String = Path.Combine(folder, name)
-        IO.File.WriteAllBytes(file, New Byte(size - 1) {})
+        Using stream As FileStream = IO.File.Create(file)
+            stream.SetLength(size)
+        End Using
         Return file
     End Function
 
