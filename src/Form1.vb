@@ -125,7 +125,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Me.WindowState <> FormWindowState.Minimized Then
             ' Me.Width is the outer window width, and 17 px is removed before halving. At the
             ' minimum width of 678, fm_width is 661 and each player gets half of it, rounded to an
@@ -299,7 +299,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TextBoxBunner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBoxBunnerMain.Click, PictureBoxBunnerFill.Click
+    Private Sub PictureBoxBunner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBoxBunnerMain.Click, PictureBoxBunnerFill.Click
         System.Diagnostics.Process.Start(JumpURL)
     End Sub
 
