@@ -659,31 +659,29 @@ Public Class Form1
         FormChkUpdate.Update()
         System.Threading.Thread.Sleep(10)
 
-        Dim TempPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         Try
 
-            If System.IO.File.Exists(TempPath & "\banner-main.png") Then
-                If System.IO.File.GetLastWriteTime(TempPath & "\banner-main.png") < Now.AddDays(-1) Then
+            If System.IO.File.Exists(exeFilePath & "\banner-main.png") Then
+                If System.IO.File.GetLastWriteTime(exeFilePath & "\banner-main.png") < Now.AddDays(-1) Then
                     If IsInternetConnected() = True Then
                         Using wc As New System.Net.WebClient
-                            wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
-                            wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
+                            wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", exeFilePath & "\banner-main.png")
+                            wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", exeFilePath & "\banner-fill.png")
                         End Using
                     End If
                 End If
-                PictureBoxBunnerMain.Load(System.IO.Path.Combine(TempPath, "banner-main.png"))
-                PictureBoxBunnerFill.Load(System.IO.Path.Combine(TempPath, "banner-fill.png"))
+                PictureBoxBunnerMain.Load(System.IO.Path.Combine(exeFilePath, "banner-main.png"))
+                PictureBoxBunnerFill.Load(System.IO.Path.Combine(exeFilePath, "banner-fill.png"))
             Else
                 Using wc As New System.Net.WebClient
-                    wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", TempPath & "\banner-main.png")
-                    wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", TempPath & "\banner-fill.png")
+                    wc.DownloadFile(ServerNameBanner & "/osp/banner-main.png", exeFilePath & "\banner-main.png")
+                    wc.DownloadFile(ServerNameBanner & "/osp/banner-fill.png", exeFilePath & "\banner-fill.png")
                 End Using
-                PictureBoxBunnerMain.Load(System.IO.Path.Combine(TempPath, "banner-main.png"))
-                PictureBoxBunnerFill.Load(System.IO.Path.Combine(TempPath, "banner-fill.png"))
+                PictureBoxBunnerMain.Load(System.IO.Path.Combine(exeFilePath, "banner-main.png"))
+                PictureBoxBunnerFill.Load(System.IO.Path.Combine(exeFilePath, "banner-fill.png"))
             End If
 
         Catch ex As Exception
-            Exit Try
         End Try
         ' The fill image sits right of the main banner and fills the rest of 661 px. With a 209 px
         ' main image, it starts at 209 and is 452 wide.
@@ -692,7 +690,6 @@ Public Class Form1
         ' Keeps the check form visible one more second before closing it.
         System.Threading.Thread.Sleep(1000)
         FormChkUpdate.Close()
-        Exit Sub
     End Sub
 
     Private Function IsInternetConnected() As Boolean
