@@ -246,8 +246,7 @@ Public Class Form1
         ' The key is the bare file name plus its size in bytes. A moved copy keeps its settings,
         ' and two files with equal name and size share one record.
         fileName2 = System.IO.Path.GetFileName(pFileName)
-        Dim fleFileInfo As New System.IO.FileInfo(pFileName)
-        fileSize2 = fleFileInfo.Length
+        fileSize2 = New System.IO.FileInfo(pFileName).Length
 
         SetStartPointAndLapTime2()
         ' This seeks to the start point just put in the text box. startPoint2 and lapTime2 take
@@ -275,8 +274,7 @@ Public Class Form1
 
         ' Same key rule as the right side: bare name plus byte size.
         fileName1 = System.IO.Path.GetFileName(pFileName)
-        Dim fleFileInfo As New System.IO.FileInfo(pFileName)
-        fileSize1 = fleFileInfo.Length
+        fileSize1 = New System.IO.FileInfo(pFileName).Length
 
         SetStartPointAndLapTime1()
         ' startPoint1 and lapTime1 follow the text boxes on the next CalcLap.
